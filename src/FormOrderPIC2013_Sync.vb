@@ -986,7 +986,7 @@ Zzzzzz:
             TimerRepeat.Interval = 500
             totalTime2 = 15
         Else
-            TimerRepeat.Interval = 60000
+            TimerRepeat.Interval = 1000
             totalTime2 = Convert.ToInt64(My.Settings.SyncTimes) * 60
         End If
         TimerRepeat.Enabled = True

@@ -3,6 +3,34 @@ Namespace ds_shopDataSetTableAdapters
     Partial Public Class ProductsTableAdapter
         Inherits Global.System.ComponentModel.Component
         
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitConnection()
+            Me._connection = New Global.System.Data.SqlClient.SqlConnection
+            Me._connection.ConnectionString = My.MySettings.Default.ConnectionString
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitCommandCollection()
+            Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(2) {}
+            Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(0).Connection = Me.Connection
+            Me._commandCollection(0).CommandText = "SELECT ProductID, BarCode, UserCode, ProductName, ProductName2, ProductName3, Pr"& _ 
+                "oductName4, ProductName5, QuantityTotal, Tax, SupplierID, CategoryID, UnitPrice,"& _ 
+                " UnitsInStock, UnitsOnOrder, ReorderLevel, Discontinued, MarketingNO, Picture, U"& _ 
+                "nitPrice2, UnitPrice3, UnitPrice4, PricePurchase, Remark, BigProductID, UnitsOnP"& _ 
+                "urchase, Image, QuantityPerUnit, QuantityPerUnit2nd, Discount, PriceTransport, P"& _ 
+                "riceFactory, DtoExipDate FROM Products"
+            Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(1) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(1).Connection = Me.Connection
+            Me._commandCollection(1).CommandText = "DELETE FROM Products;"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"DBCC CHECKIDENT (Products, RESEED, 1)"
+            Me._commandCollection(1).CommandType = Global.System.Data.CommandType.Text
+            Me._commandCollection(2) = New Global.System.Data.SqlClient.SqlCommand
+            Me._commandCollection(2).Connection = Me.Connection
+            Me._commandCollection(2).CommandText = "DELETE FROM Products"
+            Me._commandCollection(2).CommandType = Global.System.Data.CommandType.Text
+        End Sub
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
          Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Insert, true)>  _
