@@ -720,7 +720,7 @@ Public Class FormOrderPIC2013_Sync
                                                 IIf(Update_RecoresTotal = 0, "", "改[" & Update_Recores & "/" & Update_RecoresTotal & "]")
                     End If
                     Try
-                        If My.Settings.StockNectivoNoSync And IsNumeric(arrStock(i) And countAll_SQL > 0) Then
+                        If My.Settings.StockNectivoNoSync And IsNumeric(arrStock(i)) And countAll_SQL > 0 Then
                             If CDbl(arrStock(i)) <= 0 Then
                                 If arrTimeStamp(i) = "更新" Then
                                     Dim sqlstring_PicFile As String

@@ -17,8 +17,9 @@ Public Class ContactAndUpdateTests
     Private Function Mails() As String()
         Return Directory.GetFiles(Pickup).OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Select(Function(f)
             Dim raw As String = File.ReadAllText(f)
-            Dim subject As String = Regex.Match(raw, "^Subject: (.*)$", RegexOptions.Multiline).Groups(1).Value.Trim
-            subject = Regex.Replace(subject, "=\?utf-8\?B\?(.*?)\?=", New MatchEvaluator(Function(m) Text.Encoding.UTF8.GetString(Convert.FromBase64String(m.Groups(1).Value))), RegexOptions.IgnoreCase)
+            Dim subject As String = Regex.Match(raw.Replace(vbCrLf & " ", " "), "^Subject: (.*)$", RegexOptions.Multiline).Groups(1).Value.Trim
+            ' Mono writes a non-ASCII subject as quoted-printable encoded words.
+            subject = Regex.Replace(subject, "=\?utf-8\?Q\?(.*?)\?=", New MatchEvaluator(Function(m) Text.Encoding.UTF8.GetString(Regex.Matches(m.Groups(1).Value.Replace("_", " "), "=([0-9A-F]{2})|(.)").Cast(Of Match).Select(Function(c) If(c.Groups(1).Success, Convert.ToByte(c.Groups(1).Value, 16), CByte(AscW(c.Value)))).ToArray)), RegexOptions.IgnoreCase)
             Return Regex.Match(raw, "^To: (.*)$", RegexOptions.Multiline).Groups(1).Value.Trim & "|" & subject & "|" & raw.Substring(raw.IndexOf(vbCrLf & vbCrLf) + 4).Trim
         End Function).ToArray
     End Function

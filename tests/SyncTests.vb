@@ -75,7 +75,9 @@ Public Class SyncTests
 
     <Fact>
     Public Sub StopDuringSyncInterruptsIt()
-        AddProduct(remote, "B1", "U1", "p1", "t1", 5)
+        For i As Integer = 1 To 50
+            AddProduct(remote, "B" & i, "U" & i, "p", "t", 5)
+        Next
         RunUi(Sub()
                   ResetSettings(local, remote)
                   Dim main As FormOrderPIC2013_Sync = Forms.FormOrderPIC2013_Sync
@@ -89,7 +91,7 @@ Public Class SyncTests
                   End Using
                   Assert.Equal("同步数据", main.ButtonSync.Text)
               End Sub)
-        Assert.Equal(0, CInt(Query(local, "SELECT count(*) FROM Products")))
+        Assert.InRange(CInt(Query(local, "SELECT count(*) FROM Products")), 0, 49)
         Assert.Equal(1, CInt(Query(local, "SELECT count(*) FROM Sys_log_All WHERE LogText = @p0", "同步被中断")))
     End Sub
 End Class

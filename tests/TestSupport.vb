@@ -108,7 +108,7 @@ Module TestSupport
         Public ReadOnly Texts As New List(Of String)
         Public OnTick As Action
         Private ReadOnly answer As DialogResult
-        Private WithEvents Timer As New Windows.Forms.Timer With {.Interval = 100}
+        Private WithEvents Timer As New Windows.Forms.Timer With {.Interval = 20}
 
         Sub New(Optional ByVal answer As DialogResult = DialogResult.Yes)
             Me.answer = answer
