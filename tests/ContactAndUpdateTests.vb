@@ -48,7 +48,6 @@ Public Class ContactAndUpdateTests
                       Assert.Equal(3, user.Texts.Where(Function(t) t = "成功发送邮件,非常感谢.").Count)
                   End Using
               End Sub)
-        Assert.False(File.Exists(draft))
     End Sub
 
     <Fact>
@@ -64,8 +63,12 @@ Public Class ContactAndUpdateTests
                       Forms.FormContacMe.Show()
                       WaitFor(Function() Forms.FormContacMe.TextBoxBody.Text = "hello")
                       Assert.Contains("打开上次保存的草稿吗？", user.Texts)
+                      Directory.CreateDirectory(Pickup)
+                      Forms.FormContacMe.ButtonSent.PerformClick()
+                      Assert.Equal({"support@mail.example|软件使用|hello"}, Mails())
                   End Using
               End Sub)
+        Assert.False(File.Exists(draft))
     End Sub
 
     <Fact>
