@@ -1,3 +1,4 @@
+' Part of the SQL Server stand-in for ralteNo's tests and tries (see Program.vb).
 ' One catalog = one SQLite file, shared by all sessions through one connection and a lock.
 ' The T-SQL that ralteNo sends is rewritten here, statement by statement, for SQLite.
 Public Class SqliteCatalog

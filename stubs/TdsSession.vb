@@ -1,3 +1,4 @@
+' Part of the SQL Server stand-in for ralteNo's tests and tries (see Program.vb).
 ' One client connection: reads TDS messages and answers them with token streams.
 Public Class TdsSession
 
