@@ -1055,11 +1055,11 @@ Zzzzzz:
         End If
     End Sub
 
-    Private Sub CategoryIDComboBox_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CategoryIDComboBox.MouseClick
+    Private Sub CategoryIDComboBox_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CategoryIDComboBox.MouseDown
         Me.CategoriesTableAdapter.Fill(Me.Ds_shopDataSet.Categories)
     End Sub
 
-    Private Sub ComboBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseClick
+    Private Sub ComboBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseDown
         Me.CustomersTableAdapter.Fill(Me.Ds_shopDataSet.Customers)
     End Sub
 
@@ -1070,7 +1070,7 @@ Zzzzzz:
         FormSysLog_Viewer.Show()
     End Sub
 
-    Private Sub ComboBox2_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox2.MouseClick
+    Private Sub ComboBox2_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox2.MouseDown
         Me.ConfigTableAdapter.Fill(Me.Ds_shopDataSet.Config)
     End Sub
 

@@ -94,7 +94,7 @@ Module TestSupport
     End Sub
 
     Sub ClickCombo(ByVal combo As ComboBox)
-        Raise(combo, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Raise(combo, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub
 
     Sub ClickLink(ByVal link As LinkLabel)
