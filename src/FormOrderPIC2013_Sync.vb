@@ -398,6 +398,7 @@ Public Class FormOrderPIC2013_Sync
                             Application.DoEvents()
                         End If
                     End While
+                    sqlconnection_Config.Close()
                 End If
             Catch ex As Exception
                 If My.Settings.Language = "es-ES" Then
@@ -543,6 +544,8 @@ Public Class FormOrderPIC2013_Sync
                 End If
 
                 Set_log_sale("0", "商品检查更新ERR: " & ex.Message, 4.5)
+                UpdateProductVal = -10
+                Exit Sub
             End Try
             Application.DoEvents()
             UpdateProductInfo = "数组生成完毕,对比"
@@ -702,6 +705,8 @@ Public Class FormOrderPIC2013_Sync
                         MsgBox("同步被中断")
                     End If
                     Set_log_sale("0", "同步被中断", 5.1)
+                    sqlconn2.Close()
+                    sqlconn.Close()
                     Exit Sub
                 End If
 
@@ -735,7 +740,7 @@ Public Class FormOrderPIC2013_Sync
                         If imageOK = False Then
                             Dim sqlstring_PicGet As String = "SELECT Top 1   UserCode, BarCode, ProductName, ProductName2,PricePurchase,UnitPrice,UnitPrice2, ProductName3, MarketingNO,Tax,QuantityPerUnit,QuantityPerUnit2nd,UnitsInStock,Picture,CategoryID, Image,timestamp,UnitPrice3,UnitPrice4 FROM   Products Where BarCode=N'" + Replace(arrbarCode(i), "'", "''") + "'"
                             Dim sqlcommandA As New System.Data.SqlClient.SqlCommand(sqlstring_PicGet, sqlconn)
-                            Dim reader As System.Data.SqlClient.SqlDataReader = sqlcommandA.ExecuteReader()
+                            Using reader As System.Data.SqlClient.SqlDataReader = sqlcommandA.ExecuteReader()
                             While (reader.Read())
                                 Dim UserCode As String = ""
                                 Dim BarCode As String = ""
@@ -823,7 +828,10 @@ Public Class FormOrderPIC2013_Sync
                                        "  WHERE  BarCode=N'" + BarCode + "'"
                                     If SQL_quiry1(sqlstring_Update, True) = "F" Then
                                         Set_log_sale("0", "更新出错，可能为商品重复 UserCode = " & UserCode & ",BarCode = " & BarCode, 5.1)
-                                        SQL_quiry1("delete from Products Where BarCode=N'" + BarCode + "'", True)
+                                        Dim cmdDelete As New System.Data.SqlClient.SqlCommand("delete from Products Where UserCode=@UserCode AND BarCode<>@BarCode", sqlconn2)
+                                        cmdDelete.Parameters.AddWithValue("@UserCode", reader("UserCode"))
+                                        cmdDelete.Parameters.AddWithValue("@BarCode", reader("BarCode"))
+                                        cmdDelete.ExecuteNonQuery()
                                         If SQL_quiry1(sqlstring_Update, True) = "F" Then
                                             Set_log_sale("0", "更新出错，确认商品重复 UserCode = " & UserCode & ",BarCode = " & BarCode, 5.1)
                                         Else
@@ -854,7 +862,7 @@ Public Class FormOrderPIC2013_Sync
 
                                 End If
                             End While
-                            reader.Close()
+                            End Using
                         End If
                     Catch ex As Exception
                         If My.Settings.Language = "es-ES" Then
@@ -1078,7 +1086,7 @@ Zzzzzz:
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-        DownFile("http://updates.example/download/ralteNo.msi", AppPath & "\ralteNo.msi", ProgressBar1, Label11)
+        DownFile("https://updates.example/download/ralteNo.msi", AppPath & "\ralteNo.msi", ProgressBar1, Label11)
         System.Diagnostics.Process.Start(AppPath & "\ralteNo.msi")
         CMD_line("Taskkill /f /im ralteNo.exe")
     End Sub

@@ -18,7 +18,8 @@ Public Class SyncTests
         Query(remote, "INSERT INTO Config (UserID, UserPW, OrderList) VALUES (@p0, @p1, 1)", "JEFE", "1")
         Query(remote, "INSERT INTO Config (UserID, UserPW, OrderList) VALUES (@p0, @p1, 1)", "Ana", "2")
         AddProduct(remote, "B1", "U1", "p1", "t1", 5, "新品", image)
-        AddProduct(remote, "B2", "U2", "p2-new", "t2", 5, "改过")
+        ' B2's new UserCode is still held locally by B4, which the remote no longer has.
+        AddProduct(remote, "B2", "U4", "p2-new", "t2", 5, "改过")
         AddProduct(remote, "B3", "U3", "p3", "t3", 7)
         AddProduct(remote, "B5", "U5", "p5", "t5-new", 5, "资料改过")
         AddProduct(local, "B2", "U2", "p2-old", "t2", 5, "旧")
@@ -60,12 +61,16 @@ Public Class SyncTests
     <Fact>
     Public Sub RemoteAtVersion22IsUpgraded()
         Query(remote, "ALTER TABLE Products DROP COLUMN timestamp")
-        Query(remote, "UPDATE String SET LanguageName = '22' WHERE TaxType = 5")
+        Query(remote, "UPDATE String SET LanguageName = '21' WHERE TaxType = 5")
         Query(remote, "INSERT INTO Products (BarCode, UserCode, ProductName, UnitPrice, QuantityPerUnit, QuantityPerUnit2nd) VALUES ('B1', 'U1', @p0, 1, 1, 1)", "商品")
         RunUi(Sub()
                   ResetSettings(local, remote)
                   Dim main As FormOrderPIC2013_Sync = Forms.FormOrderPIC2013_Sync
                   main.Show()
+                  ' Below version 22 nothing adds the timestamp column: the product list can't be read, and the sync stops.
+                  Assert.Equal("商品检查更新失败", Sync(main))
+                  Assert.Equal("同步数据", main.ButtonSync.Text)
+                  Query(remote, "UPDATE String SET LanguageName = '22' WHERE TaxType = 5")
                   Assert.StartsWith("同步完成。", Sync(main))
               End Sub)
         Assert.Equal("24", Query(remote, "SELECT LanguageName FROM String WHERE TaxType = 5"))
