@@ -13,13 +13,13 @@ Public Class FormOrderPIC2013_Sync
     Dim UserCodeText As String = ""
     Dim StockText As String = ""
     Dim SwitchFillbyStock As Boolean = My.Settings.SwitchFillbyStock
-    Private Sub FormSync2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormOrderPIC2013_Sync_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         e.Cancel = True
         Me.Visible = False
         NotifyIcon1.Visible = True
         NotifyIcon1.BalloonTipText = "最小化"
     End Sub
-    Private Sub FormSync2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormOrderPIC2013_Sync_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         My.Application.ChangeCulture("zh-CN")
         While SQL_quiry1("SELECT   LanguageName  FROM  String  WHERE   (TaxType = 5)", True) < "19"
             updatedatabase()
@@ -942,7 +942,7 @@ Zzzzzz:
         Me.Text = "下次执行：" & sumTime
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSync.Click
+    Private Sub ButtonSync_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSync.Click
         If ButtonSync.Text = "停止" Or ButtonSync.Text = "STOP" Then
             StopProcess = True
             Exit Sub
@@ -964,7 +964,7 @@ Zzzzzz:
     Private Sub ButtonSync2010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerRefreshStatus.Tick
+    Private Sub TimerRefreshStatus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerRefreshStatus.Tick
         Try
             If UpdateProductVal = -10 Then
                 ProgressBar1.Value = 0
@@ -1048,7 +1048,7 @@ Zzzzzz:
         End
     End Sub
 
-    Private Sub TimerRepeat_Tick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerRepeat.Tick
+    Private Sub TimerRepeat_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerRepeat.Tick
         If ButtonSync.Text <> "停止" And ButtonSync.Text <> "STOP" Then
             totalTime = totalTime - 1
             Dim sumTime As String = (Now.AddSeconds(totalTime)).ToLongTimeString
@@ -1063,11 +1063,11 @@ Zzzzzz:
         End If
     End Sub
 
-    Private Sub CategoryIDComboBox_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CategoryIDComboBox.MouseDown
+    Private Sub CategoryIDComboBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CategoryIDComboBox.MouseDown
         Me.CategoriesTableAdapter.Fill(Me.Ds_shopDataSet.Categories)
     End Sub
 
-    Private Sub ComboBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseDown
+    Private Sub ComboBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseDown
         Me.CustomersTableAdapter.Fill(Me.Ds_shopDataSet.Customers)
     End Sub
 
@@ -1078,7 +1078,7 @@ Zzzzzz:
         FormSysLog_Viewer.Show()
     End Sub
 
-    Private Sub ComboBox2_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox2.MouseDown
+    Private Sub ComboBox2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox2.MouseDown
         Me.ConfigTableAdapter.Fill(Me.Ds_shopDataSet.Config)
     End Sub
 
@@ -1121,7 +1121,7 @@ Zzzzzz:
         fs.Close()
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             SQL_quiry1("DELETE FROM Products", False)
             SQL_quiry1("DBCC   CHECKIDENT   (Products,   RESEED,1) ", False)
