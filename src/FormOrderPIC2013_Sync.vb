@@ -106,8 +106,8 @@ Public Class FormOrderPIC2013_Sync
                 UpdateProductInfo = "同步类别"
                 Debug.Print("同步类别 " & Now.ToString)
                 Set_log_sale("0", "同步类别", 2)
-                Dim mLocalMAX As Integer = SQL_quiry(con1, "select max(CategoryID) From Categories", True)
-                UpdateProductMax = mLocalMAX
+                Dim maxCategoryID As Integer = SQL_quiry(con1, "select max(CategoryID) From Categories", True)
+                UpdateProductMax = maxCategoryID
                 Dim sqlstring_Categories As String = "SELECT   CategoryName, CategoryID  FROM  Categories Order by CategoryID"
                 Dim sqlconnection_Categories As New System.Data.SqlClient.SqlConnection(con1)
                 sqlconnection_Categories.Open()
@@ -117,25 +117,25 @@ Public Class FormOrderPIC2013_Sync
                 Dim rc_Categories As Integer = 0
                 SQL_quiry1("DELETE FROM Categories", False)
                 SQL_quiry1("DBCC   CHECKIDENT   (Categories,   RESEED,   0)", False)
-                Dim sqlstring_Categories_NewUser As String = ""
-                For i As Integer = 0 To mLocalMAX - 1
-                    sqlstring_Categories_NewUser = sqlstring_Categories_NewUser & "INSERT INTO [Categories] (CategoryName)  values ('" + "DELETE" + i.ToString + "');" + vbNewLine
+                Dim sqlstring_Categories_Batch As String = ""
+                For i As Integer = 0 To maxCategoryID - 1
+                    sqlstring_Categories_Batch = sqlstring_Categories_Batch & "INSERT INTO [Categories] (CategoryName)  values ('" + "DELETE" + i.ToString + "');" + vbNewLine
                 Next
-                SQL_quiry1(sqlstring_Categories_NewUser, True)
-                UpdateProductMax = mLocalMAX
+                SQL_quiry1(sqlstring_Categories_Batch, True)
+                UpdateProductMax = maxCategoryID
                 UpdateProductVal = 0
-                sqlstring_Categories_NewUser = ""
+                sqlstring_Categories_Batch = ""
                 While sqlreader_Categories.Read()
                     If Not sqlreader_Categories.IsDBNull(1) Then
 
                         UpdateProductVal = UpdateProductVal + 1
 
-                        sqlstring_Categories_NewUser = sqlstring_Categories_NewUser + "UPDATE  Categories  SET CategoryName = N'" + sqlreader_Categories.GetString(0).Replace("'", "''") + "' WHERE  (CategoryID = '" + sqlreader_Categories.GetInt32(1).ToString + "');" + vbNewLine
+                        sqlstring_Categories_Batch = sqlstring_Categories_Batch + "UPDATE  Categories  SET CategoryName = N'" + sqlreader_Categories.GetString(0).Replace("'", "''") + "' WHERE  (CategoryID = '" + sqlreader_Categories.GetInt32(1).ToString + "');" + vbNewLine
                         UpdateProductVal = sqlreader_Categories.GetInt32(1)
                     End If
                 End While
                 sqlconnection_Categories.Close()
-                SQL_quiry1(sqlstring_Categories_NewUser, True)
+                SQL_quiry1(sqlstring_Categories_Batch, True)
             Catch ex As Exception
                 If My.Settings.Language = "es-ES" Then
                     UpdateProductInfo = "sync catalogo error"
@@ -418,10 +418,10 @@ Public Class FormOrderPIC2013_Sync
             Dim arrImage() As String = Nothing
             Dim arrTimeStamp() As String = Nothing
             Dim arrStock() As String = Nothing
-            Dim arrTimeStamp_SQL() As String = Nothing
+            Dim arrRemoteTimeStamp() As String = Nothing
             Dim arrbarCode_SQL() As String = Nothing
             Dim arrImaget_SQL() As String = Nothing
-            Dim Flag_SQL() As String = Nothing
+            Dim arrLocalTimeStamp() As String = Nothing
             Dim arrstock_SQL() As Integer = Nothing
             Dim countAll As Integer = 0
             Dim countAll_SQL As Integer = 0
@@ -469,7 +469,7 @@ Public Class FormOrderPIC2013_Sync
                 ReDim arrTimeStamp(countAll)
                 ReDim arrStock(countAll)
                 ReDim arrImage(countAll)
-                ReDim arrTimeStamp_SQL(countAll)
+                ReDim arrRemoteTimeStamp(countAll)
                 Dim conn1 As New System.Data.SqlClient.SqlConnection(con1)
                 conn1.Open()
                 Dim cmd As New SqlClient.SqlCommand("select BarCode,Picture,UnitsInStock,timestamp From Products", conn1)
@@ -486,7 +486,7 @@ Public Class FormOrderPIC2013_Sync
                         arrStock(rc) = rdr.GetDouble(2).ToString
                     End If
                     If Not rdr.IsDBNull(1) Then arrImage(rc) = rdr.GetString(1).ToString
-                    If Not rdr.IsDBNull(3) Then arrTimeStamp_SQL(rc) = rdr.GetString(3).ToString
+                    If Not rdr.IsDBNull(3) Then arrRemoteTimeStamp(rc) = rdr.GetString(3).ToString
                     rc = rc + 1
                 End While
                 rdr.Close()
@@ -504,7 +504,7 @@ Public Class FormOrderPIC2013_Sync
                 countAll_SQL = SQL_quiry(My.Settings.ConnectionString, "select count(*) From Products", True)
                 ReDim arrbarCode_SQL(countAll_SQL)
                 ReDim arrImaget_SQL(countAll_SQL)
-                ReDim Flag_SQL(countAll_SQL)
+                ReDim arrLocalTimeStamp(countAll_SQL)
                 ReDim arrstock_SQL(countAll_SQL)
                 Dim conn2 As New System.Data.SqlClient.SqlConnection(My.Settings.ConnectionString)
                 conn2.Open()
@@ -523,9 +523,9 @@ Public Class FormOrderPIC2013_Sync
                         arrImaget_SQL(rc2) = "xxx"
                     End If
                     If Not rdr2.IsDBNull(3) Then
-                        Flag_SQL(rc2) = rdr2.GetString(3)
+                        arrLocalTimeStamp(rc2) = rdr2.GetString(3)
                     Else
-                        Flag_SQL(rc2) = "xxx"
+                        arrLocalTimeStamp(rc2) = "xxx"
                     End If
                     If Not rdr2.IsDBNull(2) Then
                         arrstock_SQL(rc2) = CInt(rdr2.GetDouble(2))
@@ -566,61 +566,61 @@ Public Class FormOrderPIC2013_Sync
                     Exit Sub
                 End If
                 UpdateProductVal = UpdateProductVal + 1
-                Dim pd As Boolean = False
+                Dim foundLocal As Boolean = False
                 If countAll_SQL > 0 Then
                     For i As Integer = 0 To countAll_SQL - 1
                         If arrImaget_SQL(i) <> "有" Then
                             If arrbarCode_SQL(i) = arrbarCode(n) Then
-                                Dim barcode_SQL = IIf(arrTimeStamp(n) Is DBNull.Value, "xxx", arrTimeStamp(n))
-                                Dim barcode_SQL1 = IIf(arrTimeStamp_SQL(n) Is DBNull.Value, "xxx", arrTimeStamp_SQL(n))
-                                Dim barcode_SQL2 = IIf(arrImaget_SQL(i) Is DBNull.Value, "xxx", arrImaget_SQL(i))
-                                Dim barcode_SQL3 = IIf(Flag_SQL(i) Is DBNull.Value, "xxx", Flag_SQL(i))
+                                Dim remotePicture = IIf(arrTimeStamp(n) Is DBNull.Value, "xxx", arrTimeStamp(n))
+                                Dim remoteTimeStamp = IIf(arrRemoteTimeStamp(n) Is DBNull.Value, "xxx", arrRemoteTimeStamp(n))
+                                Dim localPicture = IIf(arrImaget_SQL(i) Is DBNull.Value, "xxx", arrImaget_SQL(i))
+                                Dim localTimeStamp = IIf(arrLocalTimeStamp(i) Is DBNull.Value, "xxx", arrLocalTimeStamp(i))
                                 Try
-                                    If barcode_SQL Is Nothing Then
-                                        barcode_SQL = "xxx"
+                                    If remotePicture Is Nothing Then
+                                        remotePicture = "xxx"
                                     End If
-                                    If barcode_SQL = "null" Then
-                                        barcode_SQL = "xxx"
+                                    If remotePicture = "null" Then
+                                        remotePicture = "xxx"
                                     End If
-                                    If barcode_SQL.ToString.Length = 0 Then
-                                        barcode_SQL = "xxx"
-                                    End If
-
-                                    If barcode_SQL1 Is Nothing Then
-                                        barcode_SQL1 = "xxx"
-                                    End If
-                                    If barcode_SQL1 = "null" Then
-                                        barcode_SQL1 = "xxx"
-                                    End If
-                                    If barcode_SQL1.ToString.Length = 0 Then
-                                        barcode_SQL1 = "xxx"
+                                    If remotePicture.ToString.Length = 0 Then
+                                        remotePicture = "xxx"
                                     End If
 
-                                    If barcode_SQL2 Is Nothing Then
-                                        barcode_SQL2 = "xxx"
+                                    If remoteTimeStamp Is Nothing Then
+                                        remoteTimeStamp = "xxx"
                                     End If
-                                    If barcode_SQL2 = "null" Then
-                                        barcode_SQL2 = "xxx"
+                                    If remoteTimeStamp = "null" Then
+                                        remoteTimeStamp = "xxx"
                                     End If
-                                    If barcode_SQL2.ToString.Length = 0 Then
-                                        barcode_SQL2 = "xxx"
+                                    If remoteTimeStamp.ToString.Length = 0 Then
+                                        remoteTimeStamp = "xxx"
                                     End If
 
-                                    If barcode_SQL3 Is Nothing Then
-                                        barcode_SQL3 = "xxx"
+                                    If localPicture Is Nothing Then
+                                        localPicture = "xxx"
                                     End If
-                                    If barcode_SQL3 = "null" Then
-                                        barcode_SQL3 = "xxx"
+                                    If localPicture = "null" Then
+                                        localPicture = "xxx"
                                     End If
-                                    If barcode_SQL3.ToString.Length = 0 Then
-                                        barcode_SQL3 = "xxx"
+                                    If localPicture.ToString.Length = 0 Then
+                                        localPicture = "xxx"
+                                    End If
+
+                                    If localTimeStamp Is Nothing Then
+                                        localTimeStamp = "xxx"
+                                    End If
+                                    If localTimeStamp = "null" Then
+                                        localTimeStamp = "xxx"
+                                    End If
+                                    If localTimeStamp.ToString.Length = 0 Then
+                                        localTimeStamp = "xxx"
                                     End If
 
                                     arrImaget_SQL(i) = "有"
-                                    If barcode_SQL = barcode_SQL2 _
+                                    If remotePicture = localPicture _
                                     Then
                                         'picture相等
-                                        If barcode_SQL3 <> barcode_SQL1 Then
+                                        If localTimeStamp <> remoteTimeStamp Then
                                             arrTimeStamp(n) = "仅更新资料"
                                             Update_RecoresTotal = Update_RecoresTotal + 1
                                         Else
@@ -643,7 +643,7 @@ Public Class FormOrderPIC2013_Sync
                                         Update_RecoresTotal = Update_RecoresTotal + 1
 
                                     End If
-                                    pd = True
+                                    foundLocal = True
                                 Catch ex As Exception
                                     System.Diagnostics.Debug.Print("比较出错" & n & "  " & i)
                                 End Try
@@ -652,7 +652,7 @@ Public Class FormOrderPIC2013_Sync
                         End If
                     Next
                 End If
-                If Not pd Then
+                If Not foundLocal Then
                     Add_RecoresTotal = Add_RecoresTotal + 1
                     arrTimeStamp(n) = "新添"
                 End If
@@ -711,7 +711,7 @@ Public Class FormOrderPIC2013_Sync
                 End If
 
                 If SwitchFillbyStock And arrTimeStamp(i) = "非" Then
-                    GoTo Zzzzzz
+                    GoTo NextProduct
                 End If
 
                 If arrTimeStamp(i) = "更新" Or arrTimeStamp(i) = "新添" Or arrTimeStamp(i) = "仅更新资料" Then
@@ -812,12 +812,12 @@ Public Class FormOrderPIC2013_Sync
                                             If reader("Image") IsNot DBNull.Value Then
                                                 Dim b As Byte() = DirectCast(reader("Image"), Byte())
                                                 If b.Length = 0 Then Continue While
-                                                Dim cmdImporte As New System.Data.SqlClient.SqlCommand()
-                                                cmdImporte.Connection = sqlconn2
-                                                cmdImporte.CommandTimeout = 600000
-                                                cmdImporte.CommandText = "UPDATE   Products  SET Image =  @bytes  WHERE UserCode = N'" + UserCode + "' "
-                                                cmdImporte.Parameters.Add("@bytes", SqlDbType.Binary).Value = b
-                                                cmdImporte.ExecuteScalar()
+                                                Dim cmdImage As New System.Data.SqlClient.SqlCommand()
+                                                cmdImage.Connection = sqlconn2
+                                                cmdImage.CommandTimeout = 600000
+                                                cmdImage.CommandText = "UPDATE   Products  SET Image =  @bytes  WHERE UserCode = N'" + UserCode + "' "
+                                                cmdImage.Parameters.Add("@bytes", SqlDbType.Binary).Value = b
+                                                cmdImage.ExecuteScalar()
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -848,12 +848,12 @@ Public Class FormOrderPIC2013_Sync
                                                 If reader("Image") IsNot DBNull.Value Then
                                                     Dim b As Byte() = DirectCast(reader("Image"), Byte())
                                                     If b.Length = 0 Then Continue While
-                                                    Dim cmdImporte As New System.Data.SqlClient.SqlCommand()
-                                                    cmdImporte.Connection = sqlconn2
-                                                    cmdImporte.CommandTimeout = 600000
-                                                    cmdImporte.CommandText = "UPDATE   Products  SET Image =  @bytes  WHERE UserCode = N'" + UserCode + "' "
-                                                    cmdImporte.Parameters.Add("@bytes", SqlDbType.Binary).Value = b
-                                                    cmdImporte.ExecuteScalar()
+                                                    Dim cmdImage As New System.Data.SqlClient.SqlCommand()
+                                                    cmdImage.Connection = sqlconn2
+                                                    cmdImage.CommandTimeout = 600000
+                                                    cmdImage.CommandText = "UPDATE   Products  SET Image =  @bytes  WHERE UserCode = N'" + UserCode + "' "
+                                                    cmdImage.Parameters.Add("@bytes", SqlDbType.Binary).Value = b
+                                                    cmdImage.ExecuteScalar()
                                                 End If
                                             Catch ex As Exception
                                             End Try
@@ -873,7 +873,7 @@ Public Class FormOrderPIC2013_Sync
                         Set_log_sale("0", "商品更新ERR: " & ex.Message, 5.5)
                     End Try
                 End If
-Zzzzzz:
+NextProduct:
                 If TimerRefreshStatus.Enabled Then Application.DoEvents()
             Next
             sqlconn2.Close()
@@ -1104,15 +1104,15 @@ Zzzzzz:
         newFile = New IO.FileStream(Filename, IO.FileMode.Create)
         Dim ByteSize As Long
         ByteSize = 0
-        Dim BuOffer(1024) As Byte
+        Dim buffer(1024) As Byte
         Dim ReadByte As Integer
-        ReadByte = fs.Read(BuOffer, 0, BuOffer.Length)
+        ReadByte = fs.Read(buffer, 0, buffer.Length)
         While ReadByte > 0
             ByteSize += ReadByte
             Application.DoEvents()
-            newFile.Write(BuOffer, 0, ReadByte)
+            newFile.Write(buffer, 0, ReadByte)
             Prog.Value = ByteSize
-            ReadByte = fs.Read(BuOffer, 0, BuOffer.Length)
+            ReadByte = fs.Read(buffer, 0, buffer.Length)
             Application.DoEvents()
             Txt.Text = "下载更新 " & CStr(CInt(ByteSize / 1024 / 102.4) / 10).ToString.PadLeft(3) & "/" & CStr(CInt(FileSize / 1024 / 102.4) / 10).ToString.PadLeft(3) & "MB"
         End While
