@@ -114,7 +114,6 @@ Public Class FormOrderPIC2013_Sync
                 Dim sqlcommand_Categories As New System.Data.SqlClient.SqlCommand(sqlstring_Categories, sqlconnection_Categories)
                 Dim sqlreader_Categories As System.Data.SqlClient.SqlDataReader
                 sqlreader_Categories = sqlcommand_Categories.ExecuteReader
-                Dim rc_Categories As Integer = 0
                 SQL_quiry1("DELETE FROM Categories", False)
                 SQL_quiry1("DBCC   CHECKIDENT   (Categories,   RESEED,   0)", False)
                 Dim sqlstring_Categories_Batch As String = ""
@@ -157,7 +156,6 @@ Public Class FormOrderPIC2013_Sync
                     Dim sqlstring_Customer As String
                     Dim sqlconnection_Customer As New System.Data.SqlClient.SqlConnection(con1)
                     sqlstring_Customer = "SELECT CompanyName,Phone,ContactName,Address,AddressNumber,City,Region,PostalCode,PriceType ,Discount,EmployeeID,CustomerID FROM Customers"
-                    sqlconnection_Customer = New System.Data.SqlClient.SqlConnection(con1)
                     sqlconnection_Customer.Open()
                     Dim sqlcommand_Customer As New System.Data.SqlClient.SqlCommand(sqlstring_Customer, sqlconnection_Customer)
                     reader_Customer = sqlcommand_Customer.ExecuteReader
@@ -180,7 +178,7 @@ Public Class FormOrderPIC2013_Sync
                         UpdateProductVal = UpdateProductVal + 1
                         If Not reader_Customer.IsDBNull(0) And Not reader_Customer.IsDBNull(11) Then
                             '防止ID=0的情况，否则用户无法创建
-                            Dim EndSplit As String = Chr(9)
+                            Dim EndSplit As String = vbTab
                             Dim EndSplit2 As String = vbNewLine
                             Dim CompanyName As String = ""
                             Dim Phone As String = ""
@@ -300,7 +298,6 @@ Public Class FormOrderPIC2013_Sync
                     Dim sqlconnection_Config As New System.Data.SqlClient.SqlConnection(con1)
                     Dim reader_Config As SqlClient.SqlDataReader
                     Dim sqlstring_Config As String = "SELECT   EmployeeID, UserID, UserPW, Language, OrderList, Config, ReportDay, ReportMonth, ReportHide, DelDB, EditProduct, EditCustomer, CustomerPay  FROM Config"
-                    sqlconnection_Config = New System.Data.SqlClient.SqlConnection(con1)
                     sqlconnection_Config.Open()
                     Dim sqlcommand_Config As New System.Data.SqlClient.SqlCommand(sqlstring_Config, sqlconnection_Config)
                     reader_Config = sqlcommand_Config.ExecuteReader
@@ -321,7 +318,7 @@ Public Class FormOrderPIC2013_Sync
                         UpdateProductVal = UpdateProductVal + 1
                         If Not reader_Config.IsDBNull(0) And Not reader_Config.IsDBNull(1) Then
                             '防止ID=1的情况，否则用户无法创建
-                            Dim EndSplit As String = Chr(9)
+                            Dim EndSplit As String = vbTab
                             Dim EndSplit2 As String = vbNewLine
                             Dim EmployeeID As Integer = 0
                             Dim UserID As String = ""
@@ -485,8 +482,8 @@ Public Class FormOrderPIC2013_Sync
                     If Not rdr.IsDBNull(2) Then
                         arrStock(rc) = rdr.GetDouble(2).ToString
                     End If
-                    If Not rdr.IsDBNull(1) Then arrImage(rc) = rdr.GetString(1).ToString
-                    If Not rdr.IsDBNull(3) Then arrRemoteTimeStamp(rc) = rdr.GetString(3).ToString
+                    If Not rdr.IsDBNull(1) Then arrImage(rc) = rdr.GetString(1)
+                    If Not rdr.IsDBNull(3) Then arrRemoteTimeStamp(rc) = rdr.GetString(3)
                     rc = rc + 1
                 End While
                 rdr.Close()
@@ -1055,7 +1052,7 @@ NextProduct:
             Me.Text = "下次执行：" & sumTime & "     -" & totalTime & "s"
             If totalTime = 0 Then
                 totalTime = totalTime2
-                Me.Text = "下次执行：" & Now.AddMinutes(Convert.ToDouble(My.Settings.SyncTimes))
+                Me.Text = "下次执行：" & Now.AddMinutes(My.Settings.SyncTimes)
                 If ButtonSync.Text <> "停止" And ButtonSync.Text <> "STOP" Then
                     ButtonSync.PerformClick()
                 End If
@@ -1114,7 +1111,7 @@ NextProduct:
             Prog.Value = ByteSize
             ReadByte = fs.Read(buffer, 0, buffer.Length)
             Application.DoEvents()
-            Txt.Text = "下载更新 " & CStr(CInt(ByteSize / 1024 / 102.4) / 10).ToString.PadLeft(3) & "/" & CStr(CInt(FileSize / 1024 / 102.4) / 10).ToString.PadLeft(3) & "MB"
+            Txt.Text = "下载更新 " & CStr(CInt(ByteSize / 1024 / 102.4) / 10).PadLeft(3) & "/" & CStr(CInt(FileSize / 1024 / 102.4) / 10).PadLeft(3) & "MB"
         End While
         Prog.Visible = False
         newFile.Close()
