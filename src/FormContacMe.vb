@@ -1,9 +1,9 @@
 Public Class FormContacMe
-    Dim i As Integer = 0
+    Dim progressValue As Integer = 0
 
     Private Sub ButtonSent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSent.Click
         Timer1.Enabled = True
-        i = 0
+        progressValue = 0
         ProgressBar1.Visible = True
         Application.DoEvents()
         Dim toMailaddress As String = "support@mail.example"
@@ -17,13 +17,13 @@ Public Class FormContacMe
         ' overwritten, not appended to.
         If SentMail(ComboBoxSubject.Text + TextBoxPhone.Text, TextBoxBody.Text, toMailaddress) Then
             ProgressBar1.Visible = False
-            MsgBox("成功发送邮件,非常感谢.", 64, "系统消息")
+            MsgBox("成功发送邮件,非常感谢.", vbInformation, "系统消息")
             TextBoxBody.Text = ""
             If My.Computer.FileSystem.FileExists(AppPath + "\mail.temp") Then
                 My.Computer.FileSystem.DeleteFile(AppPath + "\mail.temp")
             End If
         Else
-            MsgBox("发送邮件出现故障,请稍后重试. 关闭窗口会自动保存草稿", 48, "系统消息")
+            MsgBox("发送邮件出现故障,请稍后重试. 关闭窗口会自动保存草稿", vbExclamation, "系统消息")
             My.Computer.FileSystem.WriteAllText(AppPath + "\mail.temp", TextBoxBody.Text, False)
         End If
         '--------发送邮件
@@ -44,8 +44,8 @@ Public Class FormContacMe
         If ProgressBar1.Visible = False Then
             Timer1.Enabled = False
         End If
-        Me.ProgressBar1.Value = i
-        i = i + 1
+        Me.ProgressBar1.Value = progressValue
+        progressValue = progressValue + 1
         Application.DoEvents()
     End Sub
 
@@ -55,8 +55,7 @@ Public Class FormContacMe
         Timer2.Enabled = False
         Try
             If My.Computer.FileSystem.FileExists(AppPath + "\mail.temp") Then
-                ' 36 shows Yes/No buttons with a question icon. A return of 6 means Yes.
-                If MsgBox("打开上次保存的草稿吗？", 36, "系统检测") = 6 Then
+                If MsgBox("打开上次保存的草稿吗？", vbYesNo + vbQuestion, "系统检测") = vbYes Then
                     TextBoxBody.Text = My.Computer.FileSystem.ReadAllText(AppPath + "\mail.temp")
                 End If
             End If
